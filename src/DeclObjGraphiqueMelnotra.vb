@@ -18,4 +18,17 @@ Module DeclObjGraphiqueMelnotra
     ''' </summary>
     Public vgObj_FrmGraphique As frmGraphique
     Public vgLangage As Short '0 en anglais, 1 en Français
+    Public ParamModifies As Boolean 'TRUE : paramètres validés dans FrmParam (FALSE : annulés)
+    Public iColEncours As Short 'n° de la couleur en cours
+    Public iInverseur As Short 'inverseur lignes/colonnes
+
+    'les chaînes en anglais ("EN" & n) et en français ("FR" & n), dans DeclObjGraphiqueMelnotra.resx
+    Private ReadOnly Chaines As New System.Resources.ResourceManager(GetType(DeclObjGraphiqueMelnotra))
+
+    ''' <summary>
+    ''' String number n in the language that vgLangage holds (0 English, 1 French).
+    ''' </summary>
+    Public Function LireResChaine(ByVal n As Short) As String
+        If vgLangage = 1 Then LireResChaine = Chaines.GetString("FR" & n) Else LireResChaine = Chaines.GetString("EN" & n)
+    End Function
 End Module
