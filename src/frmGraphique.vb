@@ -97,19 +97,19 @@ Friend Class frmGraphique
         tbTemp.ToolTipText = DeclObjGraphiqueMelnotra.LireResChaine(4)
 
         ' --- Changement de palette ---
-        tbTemp = CType(TlStrip_Graphe.Items.Item(4), ToolStripButton)
+        tbTemp = CType(TlStrip_Graphe.Items.Item(6), ToolStripButton)
         tbTemp.AutoToolTip = False
 
         tbTemp.ToolTipText = DeclObjGraphiqueMelnotra.LireResChaine(5)
 
         ' --- Apparence ---
-        tbTemp = CType(TlStrip_Graphe.Items.Item(6), ToolStripButton)
+        tbTemp = CType(TlStrip_Graphe.Items.Item(8), ToolStripButton)
         tbTemp.AutoToolTip = False
 
         tbTemp.ToolTipText = DeclObjGraphiqueMelnotra.LireResChaine(6)
 
         ' --- Sauvegarde Graphique ---
-        tbTemp = CType(TlStrip_Graphe.Items.Item(8), ToolStripButton)
+        tbTemp = CType(TlStrip_Graphe.Items.Item(4), ToolStripButton)
         tbTemp.AutoToolTip = False
 
         tbTemp.ToolTipText = DeclObjGraphiqueMelnotra.LireResChaine(32)
