@@ -84,7 +84,7 @@ Public Class C1Chart
         Dim ext = format.ToString().ToLower()
         Using dlg As New SaveFileDialog With {.DefaultExt = ext, .Filter = format.ToString() & " (*." & ext & ")|*." & ext}
             If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
-            Using bmp = Capture()
+            Using bmp = Rendered()
                 bmp.Save(dlg.FileName, format)
             End Using
         End Using
@@ -102,7 +102,7 @@ Public Class C1Chart
 
     ''' <summary>Prints the chart, as drawn, on one page of the default printer, fitted to the page.</summary>
     Public Sub PrintChart(scale As PrintScaleEnum)
-        Using doc As New PrintDocument, bmp = Capture()
+        Using doc As New PrintDocument, bmp = Rendered()
             AddHandler doc.PrintPage,
                 Sub(sender, e)
                     Dim m = e.MarginBounds, k = Math.Min(m.Width / bmp.Width, m.Height / bmp.Height)
@@ -118,13 +118,15 @@ Public Class C1Chart
 
     ''' <summary>The pie slices as they are drawn now.</summary>
     Friend Function Slices() As List(Of Slice)
-        Capture(Slices).Dispose()
+        Dim drawn As List(Of Slice) = Nothing
+        Rendered(drawn).Dispose()
+        Return drawn
     End Function
 
     ''' <summary>The chart as drawn, with the pie slices drawn in it.</summary>
-    Private Function Capture(Optional ByRef slices As List(Of Slice) = Nothing) As Bitmap
-        Capture = New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1))
-        Using g = Graphics.FromImage(Capture)
+    Private Function Rendered(Optional ByRef slices As List(Of Slice) = Nothing) As Bitmap
+        Rendered = New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1))
+        Using g = Graphics.FromImage(Rendered)
             slices = Render(g, ClientRectangle)
         End Using
     End Function
