@@ -67,6 +67,25 @@ Friend Module Aides
         If erreur IsNot Nothing Then Throw New Exception(erreur.Message, erreur)
     End Sub
 
+    ''' <summary>Checks one box or button of the settings dialog and clicks OK.</summary>
+    Sub Cocher(ByVal nom As String)
+        Parametres(Sub(frm)
+                       CObj(Controle(Of Control)(frm, nom)).Checked = True
+                       frm.CmdVA.PerformClick()
+                   End Sub)
+    End Sub
+
+    ''' <summary>One series and one point as a pie, in a 700 x 600 window: gives a point inside the
+    ''' round pie, which fills the plot left of the legend.</summary>
+    Function Camembert() As Drawing.Point
+        Dim g = Graphique(1, 1)
+        g.TypeDuGraphe = Chart2DTypeEnum.Pie
+        g.Affiche()
+        vgObj_FrmGraphique.WindowState = FormWindowState.Normal
+        vgObj_FrmGraphique.Size = New Drawing.Size(700, 600)
+        Return New Drawing.Point(Chart.Width \ 2 - 80, Chart.Height \ 2)
+    End Function
+
     Function Controle(Of T As Control)(ByVal frm As Form, ByVal nom As String) As T
         Return CType(frm.Controls.Find(nom, True)(0), T)
     End Function

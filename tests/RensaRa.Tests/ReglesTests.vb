@@ -52,10 +52,7 @@ Public Class ReglesTests
         Dim g = Graphique(1, 2)
         g.TypeDuGraphe = depart
         g.Affiche()
-        Parametres(Sub(frm)
-                       Controle(Of RadioButton)(frm, choix).Checked = True
-                       frm.CmdVA.PerformClick()
-                   End Sub)
+        Cocher(choix)
         Assert.Equal(type, Chart.ChartGroups.Group0.ChartType)
         Assert.Equal({inverse, empile}, {Chart.ChartArea.Inverted, Chart.ChartGroups.Group0.Stacked})
         Parametres(Sub(frm) Assert.True(Controle(Of RadioButton)(frm, choix).Checked))
@@ -87,10 +84,7 @@ Public Class ReglesTests
     <Fact>
     Public Sub SettingsDialog_LegendWithValues_ThenNoLegend()
         Graphique(2, 2).Affiche()
-        Parametres(Sub(frm)
-                       frm.ChkParam4.Checked = True
-                       frm.CmdVA.PerformClick()
-                   End Sub)
+        Cocher("ChkParam4")
         Assert.Equal({"S1 (11)", "S2 (21)"}, Series.Select(Function(s) s.Label))
         Assert.Equal(2S, VoirLegende)
 
@@ -136,10 +130,7 @@ Public Class ReglesTests
         Dim g = Graphique(1, 2)
         g.SetValeur(1, 1, 2) : g.SetValeur(1, 2, -2)
         g.Affiche()
-        Parametres(Sub(frm)
-                       frm.RdbType5.Checked = True
-                       frm.CmdVA.PerformClick()
-                   End Sub)
+        Cocher("RdbType5")
         Dim pourcents = Chart.ChartLabels.LabelsCollection.Where(Function(l) l.AttachMethodData.GroupIndex = 1)
         Assert.Equal({"200 %", "0 %"}, Textes(pourcents))
     End Sub
@@ -147,10 +138,7 @@ Public Class ReglesTests
     <Fact>
     Public Sub Swap_WithParetoOn_RebuildsTheCurveFromTheSwappedTable()
         Graphique(2, 3).Affiche()
-        Parametres(Sub(frm)
-                       frm.RdbType5.Checked = True
-                       frm.CmdVA.PerformClick()
-                   End Sub)
+        Cocher("RdbType5")
         Bouton(2)
         Assert.Equal(3, Series(1).Count)
         Assert.Equal({11.0, 32}, Nombres(Serie(0, 1).Y))
@@ -158,12 +146,8 @@ Public Class ReglesTests
 
     <Fact>
     Public Sub PieSlice_ReleasedOffThePie_StaysWhereItWas()
-        Dim g = Graphique(1, 1)
-        g.TypeDuGraphe = Chart2DTypeEnum.Pie
-        g.Affiche()
-        vgObj_FrmGraphique.WindowState = FormWindowState.Normal
-        vgObj_FrmGraphique.Size = New Drawing.Size(700, 600)
-        Souris("Down", Chart.Width \ 2 - 80, Chart.Height \ 2)
+        Dim p = Camembert()
+        Souris("Down", p.X, p.Y)
         Souris("Up", 2, 2)
         Assert.Equal(0, Serie(0).Offset)
     End Sub

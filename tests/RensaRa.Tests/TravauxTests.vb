@@ -121,6 +121,7 @@ Public Class TravauxTests
                        Assert.True(frm.RdbType0.Checked)
                        Assert.Equal({"Haut", "3", "2"}, {frm.TxtTitre0.Text, frm.TxtLimite0.Text, frm.TxtLimite1.Text})
                        Assert.False(frm.ChkLimite0.Checked Or frm.ChkParam1.Checked)
+                       Assert.Equal(10D, Controle(Of NumericUpDown)(frm, "udDepth").Value)
                        frm.RdbType1.Checked = True
                        frm.ChkParam1.Checked = True
                        Controle(Of NumericUpDown)(frm, "udDepth").Value = 5
@@ -149,10 +150,7 @@ Public Class TravauxTests
         Dim g = Graphique(1, 3)
         g.SetValeur(1, 1, 2) : g.SetValeur(1, 2, 3) : g.SetValeur(1, 3, 5)
         g.Affiche()
-        Parametres(Sub(frm)
-                       frm.RdbType5.Checked = True
-                       frm.CmdVA.PerformClick()
-                   End Sub)
+        Cocher("RdbType5")
 
         Assert.True(Chart.ChartGroups.Group1.Visible)
         Assert.Equal(Chart2DTypeEnum.Bar, Chart.ChartGroups.Group0.ChartType)
@@ -160,10 +158,7 @@ Public Class TravauxTests
         Dim pourcents = Chart.ChartLabels.LabelsCollection.Where(Function(l) l.AttachMethodData.GroupIndex = 1)
         Assert.Equal({"20 %", "50 %", "100 %"}, Textes(pourcents))
 
-        Parametres(Sub(frm)
-                       frm.RdbType0.Checked = True
-                       frm.CmdVA.PerformClick()
-                   End Sub)
+        Cocher("RdbType0")
         Assert.False(Chart.ChartGroups.Group1.Visible)
         Assert.Empty(Series(1))
     End Sub
@@ -204,18 +199,12 @@ Public Class TravauxTests
 
     <Fact>
     Public Sub Job17_PieSlice_DraggedOutThenDoubleClickedBack()
-        Dim g = Graphique(1, 1)
-        g.TypeDuGraphe = Chart2DTypeEnum.Pie
-        g.Affiche()
-        vgObj_FrmGraphique.WindowState = FormWindowState.Normal
-        vgObj_FrmGraphique.Size = New Drawing.Size(700, 600)
-        ' One series and one point: a single round pie that fills the plot, centred left of the legend.
-        Dim x = Chart.Width \ 2 - 80, y = Chart.Height \ 2
-        Souris("Down", x, y)
-        Souris("Up", x + 30, y + 40)
+        Dim p = Camembert()
+        Souris("Down", p.X, p.Y)
+        Souris("Up", p.X + 30, p.Y + 40)
         Assert.Equal(50, Serie(0).Offset)
 
-        Souris("DoubleClick", x + 30, y + 40)
+        Souris("DoubleClick", p.X + 30, p.Y + 40)
         Assert.Equal(0, Serie(0).Offset)
     End Sub
 
