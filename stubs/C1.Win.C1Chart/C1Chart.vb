@@ -285,7 +285,8 @@ Public Class C1Chart
             ' Inverted puts the X axis upright and the Y axis along the bottom.
             Dim inv = _area.Inverted
             Dim hAxis = If(inv, _area.AxisY, _area.AxisX), vAxis = If(inv, _area.AxisX, _area.AxisY)
-            Dim hAnno = Annotations(hAxis, If(inv, y0, x0), If(inv, y1, x1)), vAnno = Annotations(vAxis, If(inv, x0, y0), If(inv, x1, y1))
+            Dim hLo = If(inv, y0, x0), hHi = If(inv, y1, x1), vLo = If(inv, x0, y0), vHi = If(inv, x1, y1)
+            Dim hAnno = Annotations(hAxis, hLo, hHi), vAnno = Annotations(vAxis, vLo, vHi)
             Dim hSize = hAnno.Select(Function(a) TurnedSize(g, a.Value, hAxis.AnnotationRotation).Height).DefaultIfEmpty(0).Max()
             Dim vSize = vAnno.Select(Function(a) TurnedSize(g, a.Value, vAxis.AnnotationRotation).Width).DefaultIfEmpty(0).Max()
             Dim left = CInt(vSize) + 8 + If(vAxis.Text = "", 0, fh + 4), bottom = CInt(hSize) + 8 + If(hAxis.Text = "", 0, fh + 4)
@@ -299,7 +300,6 @@ Public Class C1Chart
 
             g.DrawLine(pen, plot.Left, plot.Top, plot.Left, plot.Bottom)
             g.DrawLine(pen, plot.Left, plot.Bottom, plot.Right, plot.Bottom)
-            Dim hLo = If(inv, y0, x0), hHi = If(inv, y1, x1), vLo = If(inv, x0, y0), vHi = If(inv, x1, y1)
             For Each a In hAnno
                 Dim px = CSng(plot.Left + (a.Key - hLo) / (hHi - hLo) * plot.Width)
                 g.DrawLine(pen, px, plot.Bottom, px, plot.Bottom + 4)
