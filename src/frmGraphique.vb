@@ -374,6 +374,8 @@ Friend Class frmGraphique
         strTempo = DeclObjGraphiqueMelnotra.TitreAxeX
         DeclObjGraphiqueMelnotra.TitreAxeX = DeclObjGraphiqueMelnotra.TitreAxeY
         DeclObjGraphiqueMelnotra.TitreAxeY = strTempo
+        C1Chart1.ChartArea.Axes(0).Text = DeclObjGraphiqueMelnotra.TitreAxeX
+        C1Chart1.ChartArea.Axes(1).Text = DeclObjGraphiqueMelnotra.TitreAxeY
 
         ' Errors from here end the sub silently; by then the counts, matrix and axis titles have
         ' already been swapped.

@@ -172,6 +172,7 @@ Public Class TravauxTests
 
         Assert.Equal({3S, 2S}, {nCol, nRow})
         Assert.Equal({"Valeurs", "Points"}, {TitreAxeX, TitreAxeY})
+        Assert.Equal({"Valeurs", "Points"}, {Chart.ChartArea.Axes(0).Text, Chart.ChartArea.Axes(1).Text})
         Assert.Equal(23.0F, TabValeurs(3, 2))
         Assert.Equal({"P1", "P2", "P3"}, Series.Select(Function(s) s.Label))
         Assert.Equal({13.0, 23}, Nombres(Serie(2).Y))
