@@ -250,8 +250,9 @@ Public Class C1Chart
                     Next
                 Next
             ElseIf groups.Count > 0 Then
-                ' Ranges from the data, stacked bars summed, bars given half a step on each side.
-                Dim xs As New List(Of Double), ys As New List(Of Double)
+                ' Ranges from the data, stacked bars summed (each one's base kept for drawing), bars
+                ' given half a step on each side.
+                Dim xs As New List(Of Double), ys As New List(Of Double), bases As New Dictionary(Of (ChartDataSeries, Integer), Double)
                 Dim hasBar = groups.Any(Function(grp) grp.ChartType = Chart2DTypeEnum.Bar)
                 For Each grp In groups
                     Dim sums As New Dictionary(Of String, Double)
@@ -262,7 +263,8 @@ Public Class C1Chart
                             xs.Add(x)
                             If grp.ChartType = Chart2DTypeEnum.Bar AndAlso grp.Stacked Then
                                 Dim key = x & If(y < 0, "-", "+")
-                                sums(key) = If(sums.ContainsKey(key), sums(key), 0) + y
+                                bases((ser, k)) = If(sums.ContainsKey(key), sums(key), 0)
+                                sums(key) = bases((ser, k)) + y
                                 ys.Add(sums(key))
                             Else
                                 ys.Add(y)
@@ -316,7 +318,6 @@ Public Class C1Chart
                 g.SetClip(plot, CombineMode.Intersect)
                 For Each grp In groups
                     Dim gi = If(grp Is _groups.Group0, 0, 1), shownList = Shown(grp)
-                    Dim sums As New Dictionary(Of String, Double)
                     For n = 0 To shownList.Count - 1
                         Dim s = shownList(n), ser = grp.ChartData.SeriesList(s)
                         Dim b As New SolidBrush(SeriesColor(colorBase(grp) + s)), line As New Pen(b.Color, 2)
@@ -327,9 +328,7 @@ Public Class C1Chart
                                 ' Side by side in 0.8 of a step, or one on top of the other when stacked.
                                 Dim lo As Double = 0, a = x - 0.4 + n * 0.8 / shownList.Count, w = 0.8 / shownList.Count
                                 If grp.Stacked Then
-                                    Dim key = x & If(y < 0, "-", "+")
-                                    lo = If(sums.ContainsKey(key), sums(key), 0)
-                                    sums(key) = lo + y
+                                    lo = bases((ser, k))
                                     a = x - 0.4 : w = 0.8
                                 End If
                                 Dim c1 = P(a, lo), c2 = P(a + w, lo + y)
