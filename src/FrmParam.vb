@@ -129,6 +129,7 @@ Friend Class FrmParam
 
         If RdbType0.Checked Then
             vgObj_FrmGraphique.C1Chart1.ChartGroups(0).ChartType = C1.Win.C1Chart.Chart2DTypeEnum.XYPlot
+            vgObj_FrmGraphique.C1Chart1.ChartArea.Inverted = False
         ElseIf RdbType1.Checked Then
             vgObj_FrmGraphique.C1Chart1.ChartGroups(0).ChartType = C1.Win.C1Chart.Chart2DTypeEnum.Bar
             vgObj_FrmGraphique.C1Chart1.ChartArea.Inverted = False
@@ -142,6 +143,7 @@ Friend Class FrmParam
             vgObj_FrmGraphique.C1Chart1.ChartGroups(0).ChartType = C1.Win.C1Chart.Chart2DTypeEnum.Pie
         ElseIf RdbType6.Checked Then
             vgObj_FrmGraphique.C1Chart1.ChartGroups(0).ChartType = C1.Win.C1Chart.Chart2DTypeEnum.Step
+            vgObj_FrmGraphique.C1Chart1.ChartArea.Inverted = False
         Else
             ' Reached for Pareto, or when no type button is checked. Only the flag is set and the
             ' chart type is left as it was.

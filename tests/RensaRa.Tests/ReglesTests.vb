@@ -42,12 +42,12 @@ Public Class ReglesTests
     End Sub
 
     <Theory>
-    <InlineData(0, "RdbType0", Chart2DTypeEnum.XYPlot, False, False)>
+    <InlineData(-2, "RdbType0", Chart2DTypeEnum.XYPlot, False, False)>
     <InlineData(-2, "RdbType1", Chart2DTypeEnum.Bar, False, False)>
     <InlineData(0, "RdbType2", Chart2DTypeEnum.Bar, True, False)>
     <InlineData(0, "RdbType3", Chart2DTypeEnum.Bar, False, True)>
     <InlineData(0, "RdbType4", Chart2DTypeEnum.Pie, False, False)>
-    <InlineData(0, "RdbType6", Chart2DTypeEnum.Step, False, False)>
+    <InlineData(-2, "RdbType6", Chart2DTypeEnum.Step, False, False)>
     Public Sub SettingsDialog_EachTypeIsAppliedAndShownAgain(ByVal depart As Short, ByVal choix As String, ByVal type As Chart2DTypeEnum, ByVal inverse As Boolean, ByVal empile As Boolean)
         Dim g = Graphique(1, 2)
         g.TypeDuGraphe = depart
