@@ -198,7 +198,7 @@ Friend Class FrmParam
             VoirChartLabel = False
         End If
 
-        For j = 0 To vgObj_FrmGraphique.C1Chart1.ChartLabels.LabelsCollection.Count
+        For j = 0 To vgObj_FrmGraphique.C1Chart1.ChartLabels.LabelsCollection.Count - 1
             vgObj_FrmGraphique.C1Chart1.ChartLabels.Item(j).Visible = VoirChartLabel
         Next j
 
@@ -206,8 +206,8 @@ Friend Class FrmParam
         ' The value is clamped to 1 through nRow. With nRow = 50, an entry of 80 becomes 50 and 0
         ' becomes 1. An unchecked box or non-numeric text means all rows.
         If ChkLimite0.CheckState = System.Windows.Forms.CheckState.Checked And IsNumeric(TxtLimite0.Text) Then
-            If CShort(TxtLimite0.Text) < 1 Then TxtLimite0.Text = 1
-            If CShort(TxtLimite0.Text) > nRow Then TxtLimite0.Text = nRow
+            If CDbl(TxtLimite0.Text) < 1 Then TxtLimite0.Text = 1
+            If CDbl(TxtLimite0.Text) > nRow Then TxtLimite0.Text = nRow
 
             nbLimitePoints = CShort(TxtLimite0.Text)
         Else
@@ -215,8 +215,8 @@ Friend Class FrmParam
         End If
 
         If ChkLimite1.CheckState = System.Windows.Forms.CheckState.Checked And IsNumeric(TxtLimite1.Text) Then
-            If CShort(TxtLimite1.Text) < 1 Then TxtLimite1.Text = 1
-            If CShort(TxtLimite1.Text) > nCol Then TxtLimite1.Text = nCol
+            If CDbl(TxtLimite1.Text) < 1 Then TxtLimite1.Text = 1
+            If CDbl(TxtLimite1.Text) > nCol Then TxtLimite1.Text = nCol
             nbLimiteSeries = CShort(TxtLimite1.Text)
         Else
             nbLimiteSeries = nCol

@@ -495,9 +495,9 @@ Public Class Melnotra_ObjGraphique
 
         ' Both limits take the current table size again on each call.
         nbLimitePoints = nRow : nbLimiteSeries = nCol
-        ' From here, any runtime error jumps to L0 and leaves the method, skipping all
-        ' remaining steps, including the cursor reset and Show. Errors on the lines above this
-        ' one are not caught here.
+        ' From here, any runtime error jumps to L0, which puts the cursor back and passes the
+        ' error to the caller; the chart is not shown. Errors on the lines above this one are
+        ' not caught here.
         On Error GoTo L0
         'afficher la légende
         vgObj_FrmGraphique.C1Chart1.Legend.Text = LireResChaine(2)
@@ -523,7 +523,7 @@ Public Class Melnotra_ObjGraphique
                 For j = 1 To nRow
                     ' Column 0 must hold numbers that fit in a Short. CShort rounds halves to
                     ' even, so 2.5 becomes 2 and 3.5 becomes 4. Text that is not numeric
-                    ' raises an error that ends at L0.
+                    ' raises an error that Affiche passes to its caller.
                     MySerie.X.Add(CShort(TabValeurs(0, j)))
                     MySerie.Y.Add(TabValeurs(i, j))
                 Next j
@@ -546,6 +546,7 @@ Public Class Melnotra_ObjGraphique
             Next i
             'les étiquettes de l'axe x
             If VoirEtiquettesAxeX = True Then
+                vgObj_FrmGraphique.C1Chart1.ChartArea.AxisX.ValueLabels.Clear()
                 For j = 1 To nRow
                     ' The text from column 0 of row j is attached to x-value j - 1, where the
                     ' points of that row were placed.
@@ -591,6 +592,8 @@ Public Class Melnotra_ObjGraphique
         On Error Resume Next
         Exit Sub
 L0:
+        System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
 
     '*******************************

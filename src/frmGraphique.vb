@@ -37,12 +37,14 @@ Friend Class frmGraphique
         If C1Chart1.ChartGroups.Item(0).ChartType = C1.Win.C1Chart.Chart2DTypeEnum.Pie Then
 
             ' CoordToDataIndex fills indSerie, indPoint and iDistance by reference. StartMouseX/Y
-            ' only change on a hit, so after a missed press they keep the previous press point.
+            ' take every press point, on a slice or not.
             If C1Chart1.ChartGroups.Item(0).CoordToDataIndex(e.X, e.Y, C1.Win.C1Chart.CoordinateFocusEnum.YCoord, indSerie, indPoint, iDistance) Then
                 ' Garder en mémoire le point d'origine
                 StartMouseX = e.X
                 StartMouseY = e.Y
             Else
+                StartMouseX = e.X
+                StartMouseY = e.Y
                 indSerie = -1
             End If
         End If

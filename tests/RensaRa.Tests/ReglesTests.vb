@@ -15,11 +15,12 @@ Public Class ReglesTests
     End Sub
 
     <Fact>
-    Public Sub XYChart_NonNumericX_EndsAfficheWithoutShowing()
+    Public Sub XYChart_NonNumericX_ReachesTheCallerWithoutShowing()
         Dim g = Graphique(1, 2)
         g.GraphiqueXY = True
-        g.Affiche()
+        Assert.Throws(Of InvalidCastException)(Sub() g.Affiche())
         Assert.False(vgObj_FrmGraphique.Visible)
+        Assert.Equal(Cursors.Default, Cursor.Current)
     End Sub
 
     <Fact>
@@ -74,7 +75,7 @@ Public Class ReglesTests
         Parametres(Sub(frm)
                        Assert.True(frm.ChkLimite0.Checked And frm.ChkLimite1.Checked)
                        Assert.Equal({"1", "2"}, {frm.TxtLimite0.Text, frm.TxtLimite1.Text})
-                       frm.TxtLimite0.Text = "99"
+                       frm.TxtLimite0.Text = "99999"
                        frm.CmdVA.PerformClick()
                    End Sub)
         Assert.Equal(4S, nbLimitePoints)
