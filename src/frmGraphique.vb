@@ -38,13 +38,11 @@ Friend Class frmGraphique
 
             ' CoordToDataIndex fills indSerie, indPoint and iDistance by reference. StartMouseX/Y
             ' take every press point, on a slice or not.
+            ' Garder en mémoire le point d'origine
+            StartMouseX = e.X
+            StartMouseY = e.Y
             If C1Chart1.ChartGroups.Item(0).CoordToDataIndex(e.X, e.Y, C1.Win.C1Chart.CoordinateFocusEnum.YCoord, indSerie, indPoint, iDistance) Then
-                ' Garder en mémoire le point d'origine
-                StartMouseX = e.X
-                StartMouseY = e.Y
             Else
-                StartMouseX = e.X
-                StartMouseY = e.Y
                 indSerie = -1
             End If
         End If
