@@ -225,7 +225,7 @@ Friend Class FrmParam
         ' j is not reset between the two loops. The second loop starts at nbLimiteSeries + 1. With
         ' nCol = 5 and a limit of 3, series 0 to 2 are shown and 3 and 4 are hidden.
         j = 1
-        Do While j <= CShort(nbLimiteSeries)
+        Do While j <= nbLimiteSeries
             vgObj_FrmGraphique.C1Chart1.ChartGroups(0).ChartData.SeriesList(j - 1).Display = C1.Win.C1Chart.SeriesDisplayEnum.Show
             If VoirLegende >= 1 Then
                 If VoirLegende = 1 Then

@@ -41,8 +41,7 @@ Friend Class frmGraphique
             ' Garder en mémoire le point d'origine
             StartMouseX = e.X
             StartMouseY = e.Y
-            If C1Chart1.ChartGroups.Item(0).CoordToDataIndex(e.X, e.Y, C1.Win.C1Chart.CoordinateFocusEnum.YCoord, indSerie, indPoint, iDistance) Then
-            Else
+            If Not C1Chart1.ChartGroups.Item(0).CoordToDataIndex(e.X, e.Y, C1.Win.C1Chart.CoordinateFocusEnum.YCoord, indSerie, indPoint, iDistance) Then
                 indSerie = -1
             End If
         End If
@@ -231,7 +230,7 @@ Friend Class frmGraphique
                     ' Percent of the running total over the series total, rounded to a whole
                     ' number. Example: values 2, 3, 5 give a total of 10, cumulative points 2, 5,
                     ' 10 and labels "20 %", "50 %", "100 %".
-                    vgLabel.Text = CInt(CShort(((DeclObjGraphiqueMelnotra.TabValeurs(i, j) + TempY) / ValeurTotaleT) * 100)) & " %"
+                    vgLabel.Text = CShort(((DeclObjGraphiqueMelnotra.TabValeurs(i, j) + TempY) / ValeurTotaleT) * 100) & " %"
                     vgLabel.Compass = C1.Win.C1Chart.LabelCompassEnum.NorthWest
                     vgLabel.Offset = 5
                     vgLabel.Connected = False
@@ -296,9 +295,8 @@ Friend Class frmGraphique
 
             Case 6
                 ' Cycles the palette from 21 back to 0, otherwise one step forward.
-                Dim col As C1.Win.C1Chart.ColorGeneration = C1Chart1.ColorGeneration
                 '    ToolStripButton4, Changer la palette de couleurs
-                If col = CType(21, C1.Win.C1Chart.ColorGeneration) Then
+                If C1Chart1.ColorGeneration = CType(21, C1.Win.C1Chart.ColorGeneration) Then
                     C1Chart1.ColorGeneration = CType(0, C1.Win.C1Chart.ColorGeneration)
                 Else
                     C1Chart1.ColorGeneration += 1
