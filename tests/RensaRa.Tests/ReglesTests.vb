@@ -1,4 +1,4 @@
-''' <summary>The rules, branches and error paths that the jobs rest on.</summary>
+''' <summary>The rules, branches and error paths that those uses rest on.</summary>
 Public Class ReglesTests
     Inherits EssaiGraphique
 

@@ -1,9 +1,10 @@
-''' <summary>One test for each job of shared/jobs.md (but 12, 14 and 15, checked by use).</summary>
+''' <summary>One test for each thing a client program or a user does with the chart; saving as an
+''' image, the appearance editor and printing open a dialog or print, and are checked by use.</summary>
 Public Class TravauxTests
     Inherits EssaiGraphique
 
     <Fact>
-    Public Sub Job01_CategoryChart()
+    Public Sub CategoryChart()
         Dim g As New Melnotra_ObjGraphique
         g.NbRow = 3 : g.NbCol = 2
         g.SetTitre(1, 0, "A") : g.SetTitre(2, 0, "B")
@@ -27,7 +28,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job02_XYChart_TakesXFromColumn0AsShort()
+    Public Sub XYChart_TakesXFromColumn0AsShort()
         Dim g = Graphique(1, 3)
         g.SetValeur(0, 1, 2.5) : g.SetValeur(0, 2, 3.5) : g.SetValeur(0, 3, 7)
         g.GraphiqueXY = True
@@ -40,7 +41,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job03_ChartType_HorizontalBarsThenAnotherTypeResetsTheArea()
+    Public Sub ChartType_HorizontalBarsThenAnotherTypeResetsTheArea()
         Dim g = Graphique(1, 2)
         g.TypeDuGraphe = -2
         Assert.Equal(Chart2DTypeEnum.Bar, Chart.ChartGroups.Group0.ChartType)
@@ -52,7 +53,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job04_Titles()
+    Public Sub Titles()
         Dim g = Graphique(1, 2)
         g.TitreDeFenetre = "Fenêtre" : g.TitreDuHaut = "Haut" : g.TitreDuBas = "Bas"
         g.TitreDesX = "X" : g.TitreDesY = "Y"
@@ -64,7 +65,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job05_2DOr3DView()
+    Public Sub View2DOr3D()
         Dim g = Graphique(1, 2)
         Dim vue = Chart.ChartArea.PlotArea.View3D
         g.VoirEn2D = False
@@ -77,7 +78,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job06_AxisBounds()
+    Public Sub AxisBounds()
         Dim g = Graphique(1, 2)
         g.MinimumAxeX = -1 : g.MaximumAxeX = 5 : g.MinimumAxeY = 10 : g.MaximumAxeY = 100
         Dim zone = Chart.ChartArea
@@ -85,7 +86,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job07_NoLegendEntriesAndPlainNumbersOnX()
+    Public Sub NoLegendEntriesAndPlainNumbersOnX()
         Dim g = Graphique(2, 2)
         g.Legende = 0 : g.EtiquettesAxeX = False
         g.Affiche()
@@ -96,7 +97,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job08_French_LegendTooltipsAndSettingsDialog()
+    Public Sub French_LegendTooltipsAndSettingsDialog()
         Dim g = Graphique(1, 2)
         g.Langue = 1
         g.Affiche()
@@ -113,7 +114,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job09_SettingsDialog_ShowsTheStateAndOkApplies()
+    Public Sub SettingsDialog_ShowsTheStateAndOkApplies()
         Dim g = Graphique(2, 3)
         g.TitreDuHaut = "Haut"
         g.Affiche()
@@ -146,7 +147,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job10_Pareto_CumulativeCurveThenAnotherTypeEmptiesGroup1()
+    Public Sub Pareto_CumulativeCurveThenAnotherTypeEmptiesGroup1()
         Dim g = Graphique(1, 3)
         g.SetValeur(1, 1, 2) : g.SetValeur(1, 2, 3) : g.SetValeur(1, 3, 5)
         g.Affiche()
@@ -164,7 +165,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job11_SwapRowsAndColumns_OnANonSquareTable()
+    Public Sub SwapRowsAndColumns_OnANonSquareTable()
         Dim g = Graphique(2, 3)
         g.TitreDesX = "Points" : g.TitreDesY = "Valeurs"
         g.Affiche()
@@ -181,7 +182,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job13_Palette_NextThen21BackTo0()
+    Public Sub Palette_NextThen21BackTo0()
         Graphique(1, 2).Affiche()
         Assert.Equal(3, CInt(Chart.ColorGeneration))
         Bouton(6)
@@ -192,14 +193,14 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job16_Close()
+    Public Sub CloseButton_ClosesTheWindow()
         Graphique(1, 2).Affiche()
         Bouton(12)
         Assert.False(vgObj_FrmGraphique.Visible)
     End Sub
 
     <Fact>
-    Public Sub Job17_PieSlice_DraggedOutThenDoubleClickedBack()
+    Public Sub PieSlice_DraggedOutThenDoubleClickedBack()
         Dim p = Camembert()
         Souris("Down", p.X, p.Y)
         Souris("Up", p.X + 30, p.Y + 40)
@@ -210,7 +211,7 @@ Public Class TravauxTests
     End Sub
 
     <Fact>
-    Public Sub Job18_Resize_ChartFillsTheWindowUnderTheToolbar()
+    Public Sub Resize_ChartFillsTheWindowUnderTheToolbar()
         Graphique(1, 2).Affiche()
         Dim frm = vgObj_FrmGraphique
         frm.WindowState = FormWindowState.Normal
